@@ -1,0 +1,14 @@
+''' <summary>
+''' Passes the chosen count (10 to 3000, default 100) to FrmBrowser.BuscaUltimosChats, then closes.
+''' </summary>
+Public Class FrmUltimos
+    Private Async Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim valor As Integer
+        valor = NumUlti.Value
+
+        FrmBrowser.BuscaUltimosChats(valor)
+        Me.Close()
+
+    End Sub
+
+End Class
