@@ -29,6 +29,8 @@ Public Class FrmBrowserScraper
     Private keywordIndex As Integer = 0
     Private pais As String ' Prefijo telefónico del país
     Private tipoWeb As String
+    ' Regex para buscar números de teléfono con hasta cuatro dígitos de prefijo país
+    Friend Shared ReadOnly regexTelefono As New Regex("\+?\d{1,4}[\s-]?\(?\d{2,4}\)?[\s-]?\d{2,4}[\s-]?\d{2,4}")
 
     Public Sub New(ByVal navegarUrl As String, ByVal paginas As Integer, ByVal palabrasClave As List(Of String), ByVal prefijoPais As String, ByVal sitioWeb As String)
         InitializeComponent()
@@ -43,7 +45,7 @@ Public Class FrmBrowserScraper
     ''' Returns String.Empty for rejects, otherwise an E.164-style string. Example with prefix "52":
     ''' "(55) 1234-5678" becomes "5512345678" (10 chars) and then "+525512345678".
     ''' </summary>
-    Private Function NormalizarTelefono(phone As String, prefijoPais As String) As String
+    Friend Shared Function NormalizarTelefono(phone As String, prefijoPais As String) As String
         ' Limpia el número, eliminando espacios, puntos, guiones y paréntesis
         Dim normalized As String = phone.Replace("(", "").Replace(")", "").
                                       Replace("-", "").Replace(" ", "").Replace(".", "").Trim()
@@ -105,7 +107,7 @@ Public Class FrmBrowserScraper
         Return $"https://www.google.com/search?q=%2B{pais}+{keyword}+site:{tipoWeb}"
     End Function
 
-    Private Sub ExportarResultados()
+    Friend Shared Sub ExportarResultados(resultados As IEnumerable(Of String))
         Try
             ' Crea un cuadro de diálogo para guardar archivos
             Dim sfd As New SaveFileDialog With {
@@ -124,23 +126,30 @@ Public Class FrmBrowserScraper
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Shared with FrmBrowser, which sets up its own WebView2 the same way.
+    ''' </summary>
+    Friend Shared Async Function IniciarWebView2(webView As WebView2) As Task
+        ' Configuración para WebView2 con carpeta libre de permisos
+        Dim tempFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "AutoSendPro", "WebView2")
+        ' CreateDirectory also creates the missing parent folders in the LocalApplicationData
+        ' path.
+        If Not Directory.Exists(tempFolder) Then
+            Directory.CreateDirectory(tempFolder)
+        End If
+
+        ' Inicializa WebView2 con el entorno basado en la carpeta de datos
+        Dim env = Await CoreWebView2Environment.CreateAsync(userDataFolder:=tempFolder)
+        Await webView.EnsureCoreWebView2Async(env)
+    End Function
+
     Private Async Sub FrmBrowserScraper_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MaximizeBox = False
 
         Try
-            ' Configuración para WebView2 con carpeta libre de permisos
-            Dim tempFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "AutoSendPro", "WebView2")
-            ' CreateDirectory also creates the missing parent folders in the LocalApplicationData
-            ' path.
-            If Not Directory.Exists(tempFolder) Then
-                Directory.CreateDirectory(tempFolder)
-            End If
-
-            ' Inicializa WebView2 con el entorno basado en la carpeta de datos
-            Dim env = Await CoreWebView2Environment.CreateAsync(userDataFolder:=tempFolder)
             ' The handler is attached only after the browser is ready, and it is attached once, so
             ' each navigation triggers exactly one scrape-and-advance step.
-            Await WebView2Scraper.EnsureCoreWebView2Async(env)
+            Await IniciarWebView2(WebView2Scraper)
 
             ' Configura eventos para navegación
             AddHandler WebView2Scraper.NavigationCompleted, AddressOf OnNavigationCompleted
@@ -155,6 +164,30 @@ Public Class FrmBrowserScraper
 
 
     ''' <summary>
+    ''' Returns the page's HTML; FrmBrowser reads its chat list through it too.
+    ''' </summary>
+    Friend Shared Async Function ObtenerHtml(webView As WebView2) As Task(Of String)
+        ' Script para obtener el contenido completo del DOM
+        Dim script As String = "
+        (function() {
+            return document.documentElement.outerHTML;
+        })();
+        "
+
+        ' Ejecutar el script
+        Dim resultado As String = Await webView.ExecuteScriptAsync(script)
+
+        ' Limpia el resultado JSON de comillas adicionales
+        If resultado.StartsWith("""") AndAlso resultado.EndsWith("""") Then
+            ' ExecuteScriptAsync returns the HTML as a JSON string literal. Only escaped
+            ' quotes are restored here, so other escapes such as \n stay as literal text in
+            ' the text searched.
+            resultado = resultado.Substring(1, resultado.Length - 2).Replace("\""", """")
+        End If
+        Return resultado
+    End Function
+
+    ''' <summary>
     ''' This runs after every navigation, whether or not it succeeded, so a failed load still
     ''' advances the page counter. Each call ends by starting the next navigation, which keeps the
     ''' loop going.
@@ -163,24 +196,8 @@ Public Class FrmBrowserScraper
         ' Espera a que la página y los scripts dinámicos se carguen
         Await Task.Delay(3000)
 
-        ' Script para obtener el contenido completo del DOM
-        Dim script As String = "
-        (function() {
-            return document.documentElement.outerHTML;
-        })();
-        "
-
         Try
-            ' Ejecutar el script
-            Dim resultado As String = Await WebView2Scraper.ExecuteScriptAsync(script)
-
-            ' Limpia el resultado JSON de comillas adicionales
-            If resultado.StartsWith("""") AndAlso resultado.EndsWith("""") Then
-                ' ExecuteScriptAsync returns the HTML as a JSON string literal. Only escaped
-                ' quotes are restored here, so other escapes such as \n stay as literal text in
-                ' the text searched.
-                resultado = resultado.Substring(1, resultado.Length - 2).Replace("\""", """")
-            End If
+            Dim resultado As String = Await ObtenerHtml(WebView2Scraper)
 
             ' Verifica si el HTML está disponible
             If String.IsNullOrEmpty(resultado) Then
@@ -188,12 +205,9 @@ Public Class FrmBrowserScraper
                 Return
             End If
 
-            ' Regex para buscar números de teléfono con hasta cuatro dígitos de prefijo país
-            Dim regex As New Regex("\+?\d{1,4}[\s-]?\(?\d{2,4}\)?[\s-]?\d{2,4}[\s-]?\d{2,4}")
-
             ' The whole HTML, including scripts and attributes, is searched, so the regex can
             ' match any long digit run in the page source, not only visible phone numbers.
-            Dim matches As MatchCollection = regex.Matches(resultado)
+            Dim matches As MatchCollection = regexTelefono.Matches(resultado)
 
             If matches.Count > 0 Then
                 For Each match As Match In matches
@@ -230,7 +244,7 @@ Public Class FrmBrowserScraper
                 ' The export runs only after the last keyword's last page, so closing the form
                 ' earlier loses the results.
                 MessageBox.Show("Búsqueda completada.")
-                ExportarResultados()
+                ExportarResultados(resultados)
             End If
         Else
             ' Navega a la siguiente página del resultado actual
