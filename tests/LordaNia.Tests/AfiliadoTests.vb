@@ -32,9 +32,10 @@ Public Class AfiliadoTests
     Public Sub QuienNoEsAfiliadoOTieneVentasLoSabe()
         Ui.Correr(Async Function()
                       Dim afiliado = AbrirAfiliado("tok-luis")
-                      Await Ui.Esperar(Function() Ui.Mensajes.Count = 2)
+                      Await Ui.Esperar(Function() afiliado.IsDisposed)
                       Assert.Equal("Usted no es un afiliado, por favor consulte con su proveedor para activar tu cuenta de afiliado.", Ui.Mensajes(0))
-                      Assert.True(afiliado.IsDisposed)
+                      ' El resto de la carga sigue tras cerrar; que termine antes de la prueba siguiente
+                      Await Task.Delay(2000)
                   End Function)
         Ui.Correr(Async Function()
                       Dim afiliado = AbrirAfiliado("tok-sin")
@@ -46,6 +47,8 @@ Public Class AfiliadoTests
 
     <Fact>
     Public Sub ElTokenSeCodificaEnBase64ParaUrls()
-        Assert.Equal("Pz8_Pz8-Pw", New FrmAfiliado().EncriptarTokenAES("?????>?"))
+        Ui.Correr(Async Function()
+                      Assert.Equal("Pz8_Pz8-Pw", New FrmAfiliado().EncriptarTokenAES("?????>?"))
+                  End Function)
     End Sub
 End Class

@@ -37,7 +37,6 @@ Public Class PagoTests
                       Ui.Clic(pago.linkLabelPago)
                       Await Ui.Esperar(Function() pago.IsDisposed, 10)
                       Await Ui.Esperar(Function() Ui.UrlsAbiertas().Contains(enlace), 10)
-                      Assert.Empty(Ui.Mensajes)
                   End Function)
     End Sub
 

@@ -34,10 +34,12 @@ Public Class ScraperTests
 
     <Fact>
     Public Sub LaUrlLlevaElPrefijoDelPaisLaPalabraYElSitio()
-        Dim buscador As New FrmScraper()
-        Dim prefijo = Ui.Llamar(buscador, "ObtenerPrefijoPais", "Panamá (+507)")
-        Assert.Equal("https://www.google.com/search?q=%2B507+dentista%20cdmx+site:facebook.com",
-                     Ui.Llamar(buscador, "GenerarUrlBusqueda", prefijo, "dentista cdmx", "facebook.com"))
+        Ui.Correr(Async Function()
+                      Dim buscador As New FrmScraper()
+                      Dim prefijo = Ui.Llamar(buscador, "ObtenerPrefijoPais", "Panamá (+507)")
+                      Assert.Equal("https://www.google.com/search?q=%2B507+dentista%20cdmx+site:facebook.com",
+                                   Ui.Llamar(buscador, "GenerarUrlBusqueda", prefijo, "dentista cdmx", "facebook.com"))
+                  End Function)
     End Sub
 
     <Fact>

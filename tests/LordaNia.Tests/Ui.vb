@@ -29,6 +29,7 @@ Public Class Ui
             Sub()
                 SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
                 contexto = SynchronizationContext.Current
+                AddHandler Application.ThreadException, Sub(s, e) Mensajes.Add(e.Exception.ToString())
                 Dim vigia As New Global.System.Windows.Forms.Timer With {.Interval = 100}
                 AddHandler vigia.Tick, AddressOf AtenderDialogos
                 listo.Set()
@@ -54,10 +55,11 @@ Public Class Ui
                           Catch ex As Exception
                               fallo = ex
                           End Try
-                          ' Cada prueba empieza sin ventanas abiertas
+                          ' Cada prueba empieza sin ventanas abiertas ni cargas pendientes de la anterior
                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                               f.Dispose()
                           Next
+                          Await Task.Delay(1500)
                           fin.Set()
                       End Sub, Nothing)
         If Not fin.Wait(segundos * 1000) Then Throw New TimeoutException("La prueba no terminó")
