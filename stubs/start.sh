@@ -14,7 +14,7 @@ for host in strapi.licencias.example api.example apify.epayco.co www.google.com 
 done
 
 if [ ! -f "$work/server.pfx" ]; then
-  openssl req -x509 -newkey rsa:2048 -nodes -days 365 -subj "/CN=LordaNia stubs CA" \
+  openssl req -x509 -newkey rsa:2048 -nodes -days 365 -subj "/CN=LordaNia stubs CA $(date +%s)" \
     -keyout "$work/ca.key" -out "$work/ca.crt" 2>/dev/null
   openssl req -newkey rsa:2048 -nodes -subj "/CN=LordaNia stubs" \
     -keyout "$work/server.key" -out "$work/server.csr" 2>/dev/null
