@@ -11,6 +11,17 @@ Public Class LoginTests
         Return login
     End Function
 
+    ' Login con esos datos: da su único mensaje y termina el programa
+    Private Shared Sub LoginTermina(usuario As String, token As String, mensaje As String)
+        Ui.Correr(Async Function()
+                      Dim login = Abrir(usuario, token)
+                      Assert.Equal(usuario.Replace(" ", ""), login.TxtUser.Text)
+                      login.BtnLogin.PerformClick()
+                      Assert.Equal({mensaje}, Ui.Mensajes)
+                      Assert.True(login.IsDisposed)
+                  End Function)
+    End Sub
+
     <Fact>
     Public Sub EmpiezaConLosAjustesGuardadosYLaVersion()
         MySettings.Default.usuario = "ana@correo.example"
@@ -28,39 +39,18 @@ Public Class LoginTests
 
     <Fact>
     Public Sub UnaLicenciaRechazadaDaSuMensajeYTerminaElPrograma()
-        Ui.Correr(Async Function()
-                      Dim login = Abrir("ana@correo.example", "tok-ana")
-                      login.BtnLogin.PerformClick()
-                      Assert.Equal({"La licencia no tiene acceso"}, Ui.Mensajes)
-                      Assert.True(login.IsDisposed)
-                  End Function)
+        LoginTermina("ana@correo.example", "tok-ana", "La licencia no tiene acceso")
     End Sub
 
     <Fact>
     Public Sub LosCamposVaciosDanSuMensajeYLosEspaciosSeQuitan()
-        Ui.Correr(Async Function()
-                      Dim login = Abrir("", "tok-ana")
-                      login.BtnLogin.PerformClick()
-                      Assert.Equal({"Usuario Vacio"}, Ui.Mensajes)
-                      Assert.True(login.IsDisposed)
-                  End Function)
-        Ui.Correr(Async Function()
-                      Dim login = Abrir("ana @correo.example", "  ")
-                      Assert.Equal("ana@correo.example", login.TxtUser.Text)
-                      login.BtnLogin.PerformClick()
-                      Assert.Equal({"Token Vacio"}, Ui.Mensajes)
-                      Assert.True(login.IsDisposed)
-                  End Function)
+        LoginTermina("", "tok-ana", "Usuario Vacio")
+        LoginTermina("ana @correo.example", "  ", "Token Vacio")
     End Sub
 
     <Fact>
     Public Sub SinLicenciaParaEsosDatosHayUnError()
-        Ui.Correr(Async Function()
-                      Dim login = Abrir("ana@correo.example", "otro-token")
-                      login.BtnLogin.PerformClick()
-                      Assert.Equal({"Hay un error con los datos"}, Ui.Mensajes)
-                      Assert.True(login.IsDisposed)
-                  End Function)
+        LoginTermina("ana@correo.example", "otro-token", "Hay un error con los datos")
     End Sub
 
     <Fact>
