@@ -29,7 +29,8 @@ Public Class Ui
             Sub()
                 SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
                 contexto = SynchronizationContext.Current
-                AddHandler Application.ThreadException, Sub(s, e) Mensajes.Add(e.Exception.ToString())
+                ' Mono's LinkLabel painter sometimes paints a link before it has its region; not the program's
+                AddHandler Application.ThreadException, Sub(s, e) If Not e.Exception.StackTrace.Contains("LinkLabelPainter") Then Mensajes.Add(e.Exception.ToString())
                 Dim vigia As New Global.System.Windows.Forms.Timer With {.Interval = 100}
                 AddHandler vigia.Tick, AddressOf AtenderDialogos
                 listo.Set()
