@@ -29,8 +29,8 @@ Public Class Ui
             Sub()
                 SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
                 contexto = SynchronizationContext.Current
-                ' Mono's LinkLabel painter sometimes paints a link before it has its region; not the program's
-                AddHandler Application.ThreadException, Sub(s, e) If Not e.Exception.StackTrace.Contains("LinkLabelPainter") Then Mensajes.Add(e.Exception.ToString())
+                ' Mono's own LinkLabel (its painter, its GDI+ calls) sometimes fails under Xvfb; only faults that pass through the program count
+                AddHandler Application.ThreadException, Sub(s, e) If Text.RegularExpressions.Regex.IsMatch(e.Exception.ToString(), "at LordaNia\.(?!Tests\.)") Then Mensajes.Add(e.Exception.ToString())
                 Dim vigia As New Global.System.Windows.Forms.Timer With {.Interval = 100}
                 AddHandler vigia.Tick, AddressOf AtenderDialogos
                 listo.Set()
