@@ -93,7 +93,7 @@ Partial Class FrmMain
         Me.MaximizeBox = False
         Me.Name = "FrmMain"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "AutoSend Pro"
+        Me.Text = "Menu Principal"
         Me.ResumeLayout(False)
 
     End Sub

@@ -52,7 +52,7 @@ Public Class PagoTests
                               pago.cmbMembresia.SelectedItem = plan
                               Dim datos As String = Await Ui.Llamar(pago, "CrearEnlaceDePago", token)
                               Dim pagina = Await PaginaDelPago(Newtonsoft.Json.Linq.JObject.Parse(datos)("routeLink").ToString())
-                              montos.Add(Text.RegularExpressions.Regex.Replace(pagina, ".*<h1>AutoSend Pro (\w+)</h1><p>amount: ([\d.]+)</p><p>currency: (\w+)</p>.*", "$1 $2 $3"))
+                              montos.Add(Text.RegularExpressions.Regex.Replace(pagina, ".*<h1>[^<]* (\w+)</h1><p>amount: ([\d.]+)</p><p>currency: (\w+)</p>.*", "$1 $2 $3"))
                           Next
                       Next
                       Assert.Equal({"Mensual 45.00 USD", "Trimestral 105.00 USD", "Semestral 135.00 USD", "Anual 183.00 USD",
