@@ -7,7 +7,7 @@ Imports System.Text
 Public Class FrmAfiliado
     Dim tokenUsuario As String = My.Settings.token
     ' Variables y endpoint
-    Private ReadOnly apiUrl As String = $"http://api.example:1337/api/licencias?filters[token]="
+    Private ReadOnly apiUrl As String = $"https://api.example:1337/api/licencias?filters[token]="
 
     ' Generar el enlace de afiliado
     Dim tokenEncriptado As String = EncriptarTokenAES(tokenUsuario)
@@ -95,6 +95,7 @@ Public Class FrmAfiliado
 
         ' Verificar si el usuario es afiliado y configurar el enlace de afiliado
         Await VerificarAfiliado()
+        If Me.IsDisposed Then Return ' La verificación cerró el formulario
 
         ' Configurar la grilla y cargar las ventas
         ConfigurarGrillaVentas()
@@ -103,7 +104,7 @@ Public Class FrmAfiliado
         SumarMonto()
     End Sub
     Private Async Function CargarVentasAfiliado(tokenAfiliado As String) As Task
-        Dim apiUrl As String = $"http://api.example:1337/api/venta-afiliados?filters[afiliado_id]={tokenAfiliado}"
+        Dim apiUrl As String = $"https://api.example:1337/api/venta-afiliados?filters[afiliado_id]={tokenAfiliado}"
 
         Using client As New HttpClient()
             Try

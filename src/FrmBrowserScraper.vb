@@ -104,7 +104,7 @@ Public Class FrmBrowserScraper
         keyword = Uri.EscapeDataString(keyword)
 
         ' Construye la URL de búsqueda completa
-        Return $"https://www.google.com/search?q=%2B{pais}+{keyword}+site:{tipoWeb}"
+        Return $"https://www.google.com/search?q={Uri.EscapeDataString(pais)}+{keyword}+site:{tipoWeb}"
     End Function
 
     Friend Shared Sub ExportarResultados(resultados As IEnumerable(Of String))

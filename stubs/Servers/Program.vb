@@ -1,4 +1,5 @@
-' Stand-ins for the servers that the program talks to, answered by host name on 127.0.0.1:
+' Stand-ins for the servers that the program talks to, answered by host name on 127.0.0.1
+' (api.example on 127.0.0.2, whose port 1337 takes HTTPS):
 ' the licence server (Strapi-style REST, which always refuses), billing (ePayco, always unpaid),
 ' search (Google), WhatsApp Web's chat list and the public IP service (ipify).
 ' Usage: Servers CERT.pfx LICENCIAS.json BUSQUEDA.json CHATS.json
@@ -21,6 +22,7 @@ Module Program
         builder.WebHost.ConfigureKestrel(Sub(o)
                                              o.Listen(IPAddress.Loopback, 80)
                                              o.Listen(IPAddress.Loopback, 1337)
+                                             o.Listen(IPAddress.Parse("127.0.0.2"), 1337, Sub(l) l.UseHttps(args(0)))
                                              o.Listen(IPAddress.Loopback, 443, Sub(l) l.UseHttps(args(0)))
                                          End Sub)
         Dim app = builder.Build()

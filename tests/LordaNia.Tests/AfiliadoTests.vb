@@ -34,8 +34,6 @@ Public Class AfiliadoTests
                       Dim afiliado = AbrirAfiliado("tok-luis")
                       Await Ui.Esperar(Function() afiliado.IsDisposed)
                       Assert.Equal("Usted no es un afiliado, por favor consulte con su proveedor para activar tu cuenta de afiliado.", Ui.Mensajes(0))
-                      ' El resto de la carga sigue tras cerrar; que termine antes de la prueba siguiente
-                      Await Task.Delay(2000)
                   End Function)
         Ui.Correr(Async Function()
                       Dim afiliado = AbrirAfiliado("tok-sin")
