@@ -7,7 +7,7 @@
 ''' </summary>
 Public Class FrmScraper
 
-    Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmScraper_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Configuración inicial del formulario
         Me.MaximizeBox = False
 
@@ -83,7 +83,7 @@ Public Class FrmScraper
         Dim palabrasClave As New List(Of String)()
 
         For Each item As String In lstKeywords.Items
-            palabrasClave.Add(item.ToString())
+            palabrasClave.Add(item)
         Next
 
         ' Only the first term goes into the URL. The full list is handed to the browser form.
