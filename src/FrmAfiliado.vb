@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Security.Cryptography
 Imports Newtonsoft.Json.Linq
 Imports System.Net.Http
 Imports System.Text
@@ -10,18 +9,16 @@ Public Class FrmAfiliado
     Private ReadOnly apiUrl As String = $"https://api.example:1337/api/licencias?filters[token]="
 
     ' Generar el enlace de afiliado
-    Dim tokenEncriptado As String = EncriptarTokenAES(tokenUsuario)
-    Dim url As String = $"https://ventas.example/afiliado?ref={tokenEncriptado}"
-    Public Function EncriptarTokenAES(token As String) As String
+    Dim tokenCodificado As String = CodificarTokenBase64Url(tokenUsuario)
+    Dim url As String = $"https://ventas.example/afiliado?ref={tokenCodificado}"
+    Public Function CodificarTokenBase64Url(token As String) As String
 
-        Dim tokenEncriptado As String = Convert.ToBase64String(Encoding.UTF8.GetBytes(token)).Replace("+", "-").Replace("/", "_").Replace("=", "")
-
-        Return tokenEncriptado
+        Return Convert.ToBase64String(Encoding.UTF8.GetBytes(token)).Replace("+", "-").Replace("/", "_").Replace("=", "")
     End Function
 
 
-    Private Sub ConfigurarLinkAfiliado(tokenEncriptado As String)
-        Dim url As String = $"https://ventas.example/afiliado?ref={tokenEncriptado}"
+    Private Sub ConfigurarLinkAfiliado(tokenCodificado As String)
+        Dim url As String = $"https://ventas.example/afiliado?ref={tokenCodificado}"
         LinkAfil.Text = url
         LinkAfil.Links.Clear()
         LinkAfil.Links.Add(0, url.Length, url)
@@ -72,7 +69,7 @@ Public Class FrmAfiliado
                 If json("data") IsNot Nothing AndAlso json("data").HasValues Then
                     If CBool(json("data")(0)("attributes")("isActive")) Then
                         ' Configuramos el enlace de afiliado
-                        ConfigurarLinkAfiliado(tokenEncriptado)
+                        ConfigurarLinkAfiliado(tokenCodificado)
                     Else
                         MessageBox.Show("Usted no es un afiliado, por favor consulte con su proveedor para activar tu cuenta de afiliado.")
                         Me.Close()
@@ -99,8 +96,7 @@ Public Class FrmAfiliado
 
         ' Configurar la grilla y cargar las ventas
         ConfigurarGrillaVentas()
-        Dim usuarioToken As String = My.Settings.token
-        Await CargarVentasAfiliado(usuarioToken)
+        Await CargarVentasAfiliado(My.Settings.token)
         SumarMonto()
     End Sub
     Private Async Function CargarVentasAfiliado(tokenAfiliado As String) As Task

@@ -46,7 +46,7 @@ Public Class AfiliadoTests
     <Fact>
     Public Sub ElTokenSeCodificaEnBase64ParaUrls()
         Ui.Correr(Async Function()
-                      Assert.Equal("Pz8_Pz8-Pw", New FrmAfiliado().EncriptarTokenAES("?????>?"))
+                      Assert.Equal("Pz8_Pz8-Pw", New FrmAfiliado().CodificarTokenBase64Url("?????>?"))
                   End Function)
     End Sub
 End Class
