@@ -2,11 +2,8 @@
 ''' Passes the chosen count (10 to 3000, default 100) to FrmBrowser.BuscaUltimosChats, then closes.
 ''' </summary>
 Public Class FrmUltimos
-    Private Async Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim valor As Integer
-        valor = NumUlti.Value
-
-        FrmBrowser.BuscaUltimosChats(valor)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        FrmBrowser.BuscaUltimosChats(NumUlti.Value)
         Me.Close()
 
     End Sub
