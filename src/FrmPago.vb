@@ -25,7 +25,7 @@ Public Class FrmPago
     ''' Runs once when the form loads, before the user can click anything. It first clears the
     ''' designer placeholder texts ("Label10", "...") so that nothing shows until a link exists.
     ''' </summary>
-    Private Sub FrmPagos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmPago_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label10.Text = ""
         linkLabelPago.Text = ""
         ConfigurarFormulario()
